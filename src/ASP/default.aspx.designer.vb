@@ -26,7 +26,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/admin/hostsoperatingsystems/default.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
                 Dim dependencies(1) As String
                 dependencies(0) = "~/admin/hostsoperatingsystems/default.aspx"
                 dependencies(1) = "~/admin/hostsoperatingsystems/default.aspx.vb"
@@ -131,13 +130,13 @@ Namespace ASP
 
         Private Sub __Render__control7(__w As HtmlTextWriter, parameterContainer As Control)
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/admin/hostsoperatingsystems/default.aspx", 744, 349, True})
-            Me.WriteUTF8ResourceString(__w, 0, 349, True)
+            __w.Write(vbCrLf & "<script type=""text/javascript"" src=""")
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/admin/hostsoperatingsystems/default.aspx", 1093, 131, False})
             __w.Write(Telerik.Web.SkinRegistrar.GetWebResourceUrl(Me.Page, GetType(Telerik.Web.UI.RadGrid), "Telerik.Web.UI.Skins.Metro.Common.radActionsSprite.png"))
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/admin/hostsoperatingsystems/default.aspx", 1224, 440, True})
-            Me.WriteUTF8ResourceString(__w, 349, 440, True)
+            __w.Write("""></script>" & vbCrLf)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
         End Sub
 
@@ -1181,7 +1180,6 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Protected Overrides Sub FrameworkInitialize()
             MyBase.FrameworkInitialize()
-            Me.SetStringResourcePointer(__stringResource, 0)
             __BuildControlTree(Me)
             Me.AddWrappedFileDependencies(__fileDependencies)
             Me.Request.ValidateInput()
