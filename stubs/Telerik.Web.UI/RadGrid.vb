@@ -8,7 +8,7 @@ Namespace Telerik.Web.UI
         Implements INamingContainer
 
         Private itemTable As Table
-        Friend CurrentNestedView As GridNestedViewItem
+        Private nestedViewKeys As Hashtable
 
         Public Sub New()
             MyBase.New(HtmlTextWriterTag.Div)
@@ -104,7 +104,6 @@ Namespace Telerik.Web.UI
             MasterTableView.DataKeyValues = New ArrayList()
             ViewState("DataKeys") = MasterTableView.DataKeyValues
             CreateItems(Enumerable.Range(first, count).Select(Function(index) view(index)).ToList())
-            ChildControlsCreated = True
         End Sub
 
         ' On a postback the rows are made again from view state, before their controls' own view state
@@ -114,7 +113,6 @@ Namespace Telerik.Web.UI
             If ViewState("DataKeys") IsNot Nothing Then
                 MasterTableView.DataKeyValues = DirectCast(ViewState("DataKeys"), ArrayList)
                 CreateItems(Enumerable.Repeat(Of DataRowView)(Nothing, MasterTableView.DataKeyValues.Count).ToList())
-                ChildControlsCreated = True
             End If
         End Sub
 
@@ -181,11 +179,12 @@ Namespace Telerik.Web.UI
                     nestedView.Cells.Add(New TableCell() With {.ColumnSpan = columns.Count + 1})
                     MasterTableView.NestedViewTemplate.InstantiateIn(nestedView.Cells(0))
                     If row IsNot Nothing Then
+                        nestedViewKeys = New Hashtable()
                         For Each relation In MasterTableView.NestedViewSettings.ParentTableRelation
-                            nestedView.DetailKeys(relation.DetailKeyField) = row(relation.MasterKeyField)
+                            nestedViewKeys(relation.DetailKeyField) = row(relation.MasterKeyField)
                         Next
-                        CurrentNestedView = nestedView
                         nestedView.DataBind()
+                        nestedViewKeys = Nothing
                         RaiseEvent ItemDataBound(Me, New GridItemEventArgs(nestedView))
                     End If
                 End If
@@ -203,14 +202,14 @@ Namespace Telerik.Web.UI
             End If
         End Sub
 
-        ' The nested view's data source selects the rows of the nested view that is being bound or
-        ' rendered: its select parameters take that view's parent row's key values. Its parameter
-        ' collection is left as it is, so that no other nested view binds again.
+        ' While a nested view binds, its data source's select parameters take the parent row's key
+        ' values. They are set on the select command, not on the data source's parameters, whose change
+        ' would make the nested views bound before bind again with this row's values.
         Private Sub SelectingNestedView(sender As Object, e As SqlDataSourceSelectingEventArgs)
-            If CurrentNestedView Is Nothing Then Return
+            If nestedViewKeys Is Nothing Then Return
             For Each parameter As Common.DbParameter In e.Command.Parameters
                 Dim name = parameter.ParameterName.TrimStart("@"c)
-                If CurrentNestedView.DetailKeys.ContainsKey(name) Then parameter.Value = CurrentNestedView.DetailKeys(name)
+                If nestedViewKeys.ContainsKey(name) Then parameter.Value = nestedViewKeys(name)
             Next
         End Sub
 
@@ -328,20 +327,6 @@ Namespace Telerik.Web.UI
         End Sub
 
         Public ReadOnly Property ParentItem As GridDataItem
-
-        ' The parent row's key values by the nested data source's parameter names.
-        Friend ReadOnly Property DetailKeys As Hashtable
-            Get
-                If ViewState("DetailKeys") Is Nothing Then ViewState("DetailKeys") = New Hashtable()
-                Return DirectCast(ViewState("DetailKeys"), Hashtable)
-            End Get
-        End Property
-
-        ' A data-bound control of the nested view that binds again at PreRender selects this row's details.
-        Protected Overrides Sub OnPreRender(e As EventArgs)
-            OwnerTableView.OwnerGrid.CurrentNestedView = Me
-            MyBase.OnPreRender(e)
-        End Sub
     End Class
 
     Public Enum GridItemType

@@ -28,10 +28,12 @@ Public Class GridTests
 
     <Fact>
     Public Sub NestedViewListsOnlyItsOwnHostTypesOperatingSystems()
-        Dim browser = site.SignIn("alice").Open(Site.PagePath).PostBack("RadGrid1$Item0$Expand").PostBack("RadGrid1$Item1$Expand")
+        Dim browser = site.SignIn("lee").Open(Site.PagePath).PostBack("RadGrid1$Item0$Expand").PostBack("RadGrid1$Item1$Expand")
         Assert.Equal({"Microsoft SQL Server", "PostgreSQL"}, browser.OperatingSystems(0))
         Assert.Equal({"FortiOS", "PAN-OS"}, browser.OperatingSystems(1))
         Assert.Empty(browser.OperatingSystems(2))
+        browser.PostBack("GridActionsComboBox1", comboValue:="20")
+        Assert.Equal({"Microsoft SQL Server", "PostgreSQL"}, browser.OperatingSystems(0))
         browser.PostBack("RadGrid1$Item0$Expand")
         Assert.Empty(browser.OperatingSystems(0))
         Assert.Equal({"FortiOS", "PAN-OS"}, browser.OperatingSystems(1))
