@@ -46,7 +46,7 @@ Public Class Site
 
     ' Runs SQL on the site's database and returns what sqlite3 prints.
     Public Function Sql(statement As String) As String
-        Dim sqlite = Process.Start(New ProcessStartInfo("sqlite3", Path.Combine(root, "App_Data", "passwordstate.db")) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        Dim sqlite = Process.Start(New ProcessStartInfo("sqlite3", Path.Combine(root, "App_Data", "site.db")) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
         sqlite.StandardInput.WriteLine(statement)
         sqlite.StandardInput.Close()
         Dim output = sqlite.StandardOutput.ReadToEnd().Trim()
