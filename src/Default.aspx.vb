@@ -67,13 +67,13 @@ Public Class admin_hostsoperatingsystems_default
         Dim strPageSize As String = GridActionsComboBox1.SelectedValue
 
         ' A value of "0" turns paging off, and 0 is saved as the page size. "Save" keeps the
-        ' current page size and saves the current layout. Any other value must be a whole number,
-        ' or CInt throws.
+        ' current page size (0 while paging is off) and saves the current layout. Any other value
+        ' must be a whole number, or CInt throws.
         If strPageSize = "0" Then
             RadGrid1.AllowPaging = False
         Else
             If strPageSize = "Save" Then
-                strPageSize = CStr(RadGrid1.PageSize)
+                strPageSize = If(RadGrid1.AllowPaging, CStr(RadGrid1.PageSize), "0")
             Else
                 RadGrid1.AllowPaging = True
                 RadGrid1.PageSize = CInt(strPageSize)

@@ -43,6 +43,8 @@ Public Class ActionTests
         Dim browser = site.SignIn("judy").Open(Site.PagePath).PostBack("GridActionsComboBox1", comboValue:="20").PostBack("GridActionsComboBox1", comboValue:="Save")
         Assert.Equal(20, browser.HostTypes().Count)
         Assert.Equal("20", site.Sql("SELECT PageSize FROM GridSettings WHERE UserName = 'judy';"))
+        browser.PostBack("GridActionsComboBox1", comboValue:="0").PostBack("GridActionsComboBox1", comboValue:="Save")
+        Assert.Equal("0", site.Sql("SELECT PageSize FROM GridSettings WHERE UserName = 'judy';"))
     End Sub
 
     <Fact>
