@@ -89,14 +89,14 @@ Public Class admin_hostsoperatingsystems_default
         GridActionsComboBox1.SelectedValue = "Grid Layout Actions..."
 
         Const cstext As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", cstext.ToString(), True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", cstext, True)
     End Sub
 
     Protected Sub RadMenu1_ItemClick(sender As Object, e As RadMenuEventArgs)
         ' The row command to which a word is registered, determines the action to take
-        Dim rowClicked(1) As String
+        Dim rowClicked() As String
         ' Only element 0 is used. It must be a whole number, or CInt throws.
-        rowClicked = e.Item.Value.ToString.Split("¿"c)
+        rowClicked = e.Item.Value.Split("¿"c)
         Dim itemSelected As String = e.Item.Text
 
         Select Case itemSelected
@@ -112,26 +112,24 @@ Public Class admin_hostsoperatingsystems_default
             Dim menu1 As RadMenu = CType(e.Item.FindControl("RadMenu1"), RadMenu)
             ' This needs both HostTypeID and Inbuilt among the table view's data key names. It
             ' reads them by ItemIndex for the row being bound.
-            Dim strHostTypeID As String = DirectCast(DirectCast(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex), Hashtable)("HostTypeID").ToString()
-            Dim strInbuilt As String = DirectCast(DirectCast(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex), Hashtable)("Inbuilt").ToString()
-
-            Dim strHostTypeIDWithList As String = strHostTypeID
+            Dim strHostTypeID As String = DirectCast(e.Item.OwnerTableView.DataKeyValues(e.Item.ItemIndex), Hashtable)("HostTypeID").ToString()
+            Dim strInbuilt As String = DirectCast(e.Item.OwnerTableView.DataKeyValues(e.Item.ItemIndex), Hashtable)("Inbuilt").ToString()
 
             Dim MenuItem As RadMenuItem = menu1.FindItemByText("Delete")
             ' The value holds only the host type ID, so the split in RadMenu1_ItemClick gives one
             ' element and element 0 is the ID.
-            MenuItem.Value = strHostTypeIDWithList
+            MenuItem.Value = strHostTypeID
 
             ' A Boolean key value converts to the string "True", so built-in host types cannot be
             ' deleted from the menu.
             If strInbuilt = "True" Then
-                CType(menu1.FindItemByText("Delete"), ControlItem).Enabled = False
-                CType(menu1.FindItemByText("Delete"), WebControls.WebControl).ToolTip = "You cannot delete Inbuilt Host Type records."
+                menu1.FindItemByText("Delete").Enabled = False
+                menu1.FindItemByText("Delete").ToolTip = "You cannot delete Inbuilt Host Type records."
             End If
 
             ' On a passive node, Delete is disabled on every row, not only on built-in ones.
             If Session("PassiveNode") = True Then
-                CType(menu1.FindItemByText("Delete"), ControlItem).Enabled = False
+                menu1.FindItemByText("Delete").Enabled = False
             End If
         End If
     End Sub
